@@ -1,5 +1,4 @@
 #Region "Imports"
-Imports Microsoft.VisualBasic.Compatibility
 Imports System
 Imports System.Runtime
 Imports UserDefault
