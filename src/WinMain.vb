@@ -6,8 +6,8 @@ Imports UserDefault
 
 #Region "WinMain"
 Module WinMain
-#Region "MyDeviceLoost"
-    Public MyDeviceLoost As Boolean
+#Region "MyDeviceLost"
+    Public MyDeviceLost As Boolean
 #End Region
 
 #Region "Main"
