@@ -33,9 +33,9 @@ Module WinMain
         Dim bExit As Boolean
         Do
 
-            ' 27 is the ASCII code for Escape; the loop condition is checked at the end, so the
+            ' The loop condition is checked at the end, so the
             ' current frame is still drawn before exiting.
-            If MYUSER.GetKeyAsci() = 27 Then
+            If MYUSER.GetKeyAsci() = Keys.Escape Then
                 bExit = True
             End If
 
